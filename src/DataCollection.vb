@@ -2,7 +2,7 @@
 ''' Holds the values gathered across the wizard steps.
 ''' </summary>
 Friend Class DataCollection
-    Public txtPCID As String = ""
+    Public txtPCID As String = Environment.MachineName
     Public txtProductName As String = ""
     Public dblProductVersion As Double = 0
 

@@ -149,7 +149,7 @@ Class PublicMethods
         myRijndael.Padding = PaddingMode.PKCS7
 
         'Default IV
-        Dim Init_Vector() As Byte = New Byte(31) {} 'Placeholder: set the 32-byte default IV
+        Dim Init_Vector() As Byte = New Byte(31) {141, 48, 215, 103, 162, 193, 173, 119, 198, 24, 192, 126, 139, 254, 135, 171, 240, 93, 181, 125, 72, 172, 176, 23, 179, 201, 118, 36, 231, 178, 243, 210}
 
         myRijndael.IV = Init_Vector
 

@@ -10,6 +10,15 @@ Public Class Registration
     ''' holds "Registered", "Trialling", "Unregistered" or "DeniedUserAgreement".
     ''' </summary>
     Friend Shared strIsRegistered As String
+
+    ''' <summary>
+    ''' Wizard pages that ctl08Working returns to: the payment page when an order fails, the
+    ''' paid page once it has gone through.
+    ''' </summary>
+    Friend Enum enumSteps
+        stepPayment = 7
+        stepAutoRegMsg = 9
+    End Enum
     Dim XMLFileLocation As String = ""
     Dim myLog As FileStream
 

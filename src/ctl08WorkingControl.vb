@@ -103,7 +103,7 @@ Partial Friend Class ctl08Working
 
         Dim bolConcurrecyMessage As Boolean
         Dim objPublicMethods As New PublicMethods
-        Dim objRegistration As New Registration
+        Dim objRegistration As New CYVETOWebService.Registration
         Dim objNetCred As New System.Net.NetworkCredential("YOUR_USERNAME", "YOUR_PASSWORD", "YOUR_DOMAIN")
         objRegistration.Url = objPublicMethods.WebserviceURL
         objRegistration.Credentials = objNetCred
@@ -192,7 +192,7 @@ Partial Friend Class ctl08Working
 
         'Create Instance of the WebMethod class
         Dim objPublicMethods As New PublicMethods
-        Dim objRegistration As New Registration
+        Dim objRegistration As New CYVETOWebService.Registration
         'Create NetworkCrdentials object to validate RegistratoinWebService
         Dim objNetCred As New System.Net.NetworkCredential("YOUR_USERNAME", "YOUR_PASSWORD", "YOUR_DOMAIN")
         'Assign the Credentials object to webService

@@ -86,7 +86,7 @@ Friend Class ctl10Registered
 				objPublicMethods.WriteXMLFile(XMLRowNumber.RegisteredTo, sCompanyName)
 				objPublicMethods.WriteXMLFile(XMLRowNumber.IsRegistered, "true")
 				lblRegistered.Text = "Thank you for registering your product"
-				strIsRegistered = "Registered"
+				Registration.strIsRegistered = "Registered"
 				lblName.Text = objPublicMethods.ReadXMLFile(XMLRowNumber.RegisteredTo)
 				If lblName.Text.Length = 0 Then lblName.Text = "Unknown"
 
