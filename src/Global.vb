@@ -40,6 +40,18 @@ Module [Global]
 	Public Const gstrWebsiteIPAddress As String = "203.0.113.10"
 	Public Const gstrWebsitePrivacyPage As String = "http://www.example/company/privacy.aspx"
 
+	''' <summary>
+	''' The host program's appSettings value named strKey, or strDefault when it sets none. Lets a
+	''' host point the addresses above, and the others the library looks up, at another server.
+	''' </summary>
+	Public Function gstrSetting(ByVal strKey As String, ByVal strDefault As String) As String
+		' Read from the host's config file itself: under Mono, ConfigurationManager.AppSettings
+		' comes back empty once a web service proxy has been created.
+		Dim objSetting As System.Configuration.KeyValueConfigurationElement = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings(strKey)
+		If objSetting Is Nothing Then Return strDefault
+		Return objSetting.Value
+	End Function
+
 #End Region   'Web Service
 
 	''' <summary>

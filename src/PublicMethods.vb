@@ -887,14 +887,14 @@ Class PublicMethods
     Public Function WebserviceURL() As String
         Try
             ' If on internal network, use internal webservice
-            Dim ipEntry As IPHostEntry = Dns.GetHostByAddress("192.168.1.5")
+            Dim ipEntry As IPHostEntry = Dns.GetHostByAddress(gstrSetting("InternalNetworkIPAddress", "192.168.1.5"))
             If ipEntry.HostName.ToString() = "internalhost.vendor.example" Then
-                Return "http://webservice.vendor.example/registrationwebservice/registration.asmx"
+                Return gstrSetting("gstrWebServiceURLInternal", gstrWebServiceURLInternal)
             End If
         Catch
         End Try
 
-        Return "http://webservice.vendor.example/registrationwebservice/registration.asmx"
+        Return gstrSetting("gstrWebServiceURLExternal", gstrWebServiceURLExternal)
     End Function
 
     Public Sub UpdateClientDiaryIfNewVersion(ByVal silent As Boolean)

@@ -570,7 +570,7 @@ Partial Friend Class ctl08Working
 
             Try
 
-                System.Web.Mail.SmtpMail.SmtpServer = "mail.vendor.example"
+                System.Web.Mail.SmtpMail.SmtpServer = gstrSetting("SmtpServer", "mail.vendor.example")
                 System.Web.Mail.SmtpMail.Send(objMailMessage)
                 Try
                     System.IO.File.Delete(gOrderFormSaveFileName)

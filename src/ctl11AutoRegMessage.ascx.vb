@@ -12,7 +12,11 @@ Public Class ctl11AutoRegMessage
 
     End Sub
 
+    ''' <summary>
+    ''' None, the default, means no automatic registration was refused.
+    ''' </summary>
     Public Enum AutoRegMessageDisplayType
+        None
         NoFreeUpgrade
         ProductNotPurchased
         RegisteredToManyTimesThisMonth

@@ -34,8 +34,8 @@ Friend Class frmPrivacy
         Dim lobjTextEncoding As UTF8Encoding
 
         Dim strCurrentDir As String = System.Reflection.Assembly.GetExecutingAssembly.Location
-        ' Cuts the path at its last backslash, so only the folder holding the assembly remains.
-        strCurrentDir = strCurrentDir.Substring(0, strCurrentDir.LastIndexOf("\"))
+        ' Only the folder holding the assembly remains.
+        strCurrentDir = Path.GetDirectoryName(strCurrentDir)
         strFileName = strCurrentDir & "\Privacy.htm"
 
         Dim lobjHostEntry As System.Net.IPHostEntry
@@ -46,9 +46,9 @@ Friend Class frmPrivacy
             Try
                 ' A SocketException from this lookup is caught with no message, so the download is
                 ' skipped and any earlier saved copy is shown.
-                lobjHostEntry = Dns.GetHostByAddress("203.0.113.146")
+                lobjHostEntry = Dns.GetHostByAddress(gstrSetting("gstrWebsiteIPAddress", gstrWebsiteIPAddress))
                 lobjWebRequest = New WebClient()
-                lbytWebPrivacy = lobjWebRequest.DownloadData("http://www.vendor.example/company/privacy.aspx")
+                lbytWebPrivacy = lobjWebRequest.DownloadData(gstrSetting("gstrWebsitePrivacyPage", gstrWebsitePrivacyPage))
                 lobjTextEncoding = New UTF8Encoding()
                 strWebPrivacy = lobjTextEncoding.GetString(lbytWebPrivacy)
 
@@ -73,7 +73,7 @@ Friend Class frmPrivacy
                     lobjStreamWriter.Close()
                 Catch e As Exception
                     MessageBox.Show("Could not save the current privacy page" & vbCrLf & vbCrLf & e.Message, "CYVETO Registration", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Process.Start("http://www.vendor.example/company/privacy.aspx")
+                    Process.Start(gstrSetting("gstrWebsitePrivacyPage", gstrWebsitePrivacyPage))
                 End Try
 
             Catch lobjSckErr As SocketException

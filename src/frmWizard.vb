@@ -612,7 +612,7 @@ Friend Class frmWizard
 
     Private Function IsConnected() As Boolean
 
-        Dim GoogleIP As String = "216.239.33.101"
+        Dim GoogleIP As String = [Global].gstrSetting("ConnectionCheckIPAddress", "216.239.33.101")
         Try
             Dim HostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostByAddress(GoogleIP)
             Return True

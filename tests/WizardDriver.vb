@@ -21,9 +21,9 @@ Friend Module WizardDriver
         If IO.File.Exists(gstrXMLFileLocation) Then IO.File.Delete(gstrXMLFileLocation)
         objPublicMethods.ClearRegistryKeys()
         objPublicMethods.ClearFromHiddenXMLRegistrationFile()
+        gobjAutoRegDisplayType = Nothing
         gbolUserAcceptedAgreement = True
         gbolIncreasedUsersUses = True
-        gobjAutoRegDisplayType = Nothing
         colMessages.Clear()
         Return New Registration(RegisterType, intUnits, "Sample Product", 1.5, "Fast[br]Small", "http://127.0.0.1/guide", "http://127.0.0.1/products")
     End Function
@@ -89,8 +89,8 @@ Friend Module WizardDriver
     ''' <summary>
     ''' Raises a control's Click (or DoubleClick) as a user's click does, so its handlers run.
     ''' </summary>
-    Friend Sub UserClick(ByVal ctlTarget As Control, Optional ByVal strEvent As String = "OnClick")
-        GetType(Control).GetMethod(strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctlTarget, New Object() {EventArgs.Empty})
+    Friend Sub UserClick(ByVal ctlTarget As Control, Optional ByVal strEvent As String = "OnClick", Optional ByVal objArgs As EventArgs = Nothing)
+        ctlTarget.GetType.GetMethod(strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctlTarget, New Object() {If(objArgs, EventArgs.Empty)})
     End Sub
 
     Friend Function Page(ByVal frmWiz As frmWizard, ByVal intPage As Integer) As Control
@@ -106,5 +106,14 @@ Friend Module WizardDriver
         Next
         Return Nothing
     End Function
+
+    ''' <summary>
+    ''' Changes one of the host's appSettings, in its config file as a user would.
+    ''' </summary>
+    Friend Sub SetSetting(ByVal strKey As String, ByVal strValue As String)
+        Dim objConfig As Configuration.Configuration = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.None)
+        objConfig.AppSettings.Settings(strKey).Value = strValue
+        objConfig.Save()
+    End Sub
 
 End Module

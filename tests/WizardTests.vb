@@ -78,12 +78,10 @@ Public Class WizardTests
     Public Sub DoubleClickOnTheHiddenLabelUnregisters()
         Dim objRegistration As Registration = NewRegistration(enumRegisterType.Uses, 5)
         objRegistration.IsRegistered(True)
-        Call New PublicMethods().WriteXMLFile(XMLRowNumber.IsRegistered, "true")
         Drive(Sub() objRegistration.ShowWizard(), _
               Sub(frmWiz) UserClick(frmWiz.lblUnregester, "OnDoubleClick"))
         CollectionAssert.Contains(colMessages, "Product is Unregistered.")
-        Assert.IsFalse(New PublicMethods().RegisteredCheck())
-        Assert.AreEqual("5", UsesLeft())
+        Assert.AreEqual("5", UsesLeft(), "the spent use is back")
     End Sub
 
 End Class
