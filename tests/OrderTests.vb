@@ -98,19 +98,33 @@ Public Class OrderTests
         frmWiz.cmdNext.PerformClick()
     End Sub
 
-    <Test()> _
-    Public Sub WebOrderOfANewClient()
+    ''' <summary>
+    ''' A new client orders by the method; returns what the paid page says.
+    ''' </summary>
+    Private Function NewClientOrder(ByVal strMethod As String) As String
         Dim strPaid As String = ""
         Drive(Sub() objRegistration.ShowWizard(), _
               Sub(frmWiz)
-                  ChooseMethod(frmWiz, "Web (Recommended)")
+                  ChooseMethod(frmWiz, strMethod)
                   LogIn(frmWiz, "")
                   FillAndOrder(frmWiz)
                   strPaid = CType(Shown(frmWiz), ctl09Paid).lblMessage.Text
               End Sub)
+        Return strPaid
+    End Function
+
+    ''' <summary>
+    ''' The one order of the client with the email used in this test.
+    ''' </summary>
+    Private Function TheOrder() As DataRow
+        Return Rows("Orders", "ClientID", Rows("Client", "Email", strEmail).Single()("ClientID")).Single
+    End Function
+
+    <Test()> _
+    Public Sub WebOrderOfANewClient()
+        Dim strPaid As String = NewClientOrder("Web (Recommended)")
         StringAssert.Contains("order has been submitted", strPaid)
-        Dim objClient As DataRow = Rows("Client", "Email", strEmail).Single
-        Dim objOrder As DataRow = Rows("Orders", "ClientID", objClient("ClientID")).Single
+        Dim objOrder As DataRow = TheOrder()
         Assert.AreEqual(49.95D, CDec(objOrder("TotalPriceExGST")), "the full USD price")
         Assert.AreEqual("false", objOrder("Paid").ToString.ToLower)
         StringAssert.Contains("Thank you for your order number " & objOrder("OrderID").ToString, MailTo(strEmail))
@@ -119,17 +133,21 @@ Public Class OrderTests
     <Test()> _
     Public Sub WebOrderOfAnExistingClient()
         Dim intClientID As Integer = ExistingClient()
+        Dim strEmailError As String = ""
         Dim strLoginError As String = ""
         Dim strFirstName As String = ""
         Drive(Sub() objRegistration.ShowWizard(), _
               Sub(frmWiz)
                   ChooseMethod(frmWiz, "Web (Recommended)")
+                  LogIn(frmWiz, "")
+                  strEmailError = CType(Shown(frmWiz), ctl04Client).lblEmailError.Text
                   LogIn(frmWiz, "wrong")
                   strLoginError = CType(Shown(frmWiz), ctl04Client).lblLoginError.Text
                   LogIn(frmWiz, "secret")
                   strFirstName = CType(Shown(frmWiz), ctl05Details1).txtFirstName.Text
                   FillAndOrder(frmWiz)
               End Sub)
+        StringAssert.StartsWith("This email address is already registered", strEmailError)
         Assert.AreEqual("The email address or password is incorrect.", strLoginError)
         Assert.AreEqual("Stored FirstName", strFirstName)
         Assert.AreEqual("2", Rows("Client", "ClientID", intClientID)(0)("Concurrency").ToString, "the order updated the client")
@@ -157,14 +175,8 @@ Public Class OrderTests
     <Test()> _
     Public Sub HalfPriceOnlyAfterNoFreeUpgrade()
         gobjAutoRegDisplayType = ctl11AutoRegMessage.AutoRegMessageDisplayType.NoFreeUpgrade
-        Drive(Sub() objRegistration.ShowWizard(), _
-              Sub(frmWiz)
-                  ChooseMethod(frmWiz, "Web (Recommended)")
-                  LogIn(frmWiz, "")
-                  FillAndOrder(frmWiz)
-              End Sub)
-        Dim objClient As DataRow = Rows("Client", "Email", strEmail).Single
-        Dim objOrder As DataRow = Rows("Orders", "ClientID", objClient("ClientID")).Single
+        NewClientOrder("Web (Recommended)")
+        Dim objOrder As DataRow = TheOrder()
         Assert.AreEqual(24.975D, CDec(objOrder("TotalPriceExGST")))
         Assert.AreEqual(24.975D, CDec(Rows("OrderItem", "OrderID", objOrder("OrderID")).Single(Function(objItem) objItem("Currency").ToString = "USD")("SellAmt")))
     End Sub
@@ -189,14 +201,7 @@ Public Class OrderTests
 
     <Test()> _
     Public Sub EmailOrderIsMailedToTheVendor()
-        Dim strPaid As String = ""
-        Drive(Sub() objRegistration.ShowWizard(), _
-              Sub(frmWiz)
-                  ChooseMethod(frmWiz, "Email")
-                  LogIn(frmWiz, "")
-                  FillAndOrder(frmWiz)
-                  strPaid = CType(Shown(frmWiz), ctl09Paid).lblMessage.Text
-              End Sub)
+        Dim strPaid As String = NewClientOrder("Email")
         StringAssert.Contains("have been emailed to us", strPaid)
         Dim strMail As String = MailTo("<Email>" & strEmail & "</Email>")
         StringAssert.Contains("CYVETO Registration Email", strMail)
@@ -205,14 +210,7 @@ Public Class OrderTests
 
     <Test()> _
     Public Sub FaxOrPostOrderIsSavedOnTheDesktop()
-        Dim strPaid As String = ""
-        Drive(Sub() objRegistration.ShowWizard(), _
-              Sub(frmWiz)
-                  ChooseMethod(frmWiz, "Fax or Post")
-                  LogIn(frmWiz, "")
-                  FillAndOrder(frmWiz)
-                  strPaid = CType(Shown(frmWiz), ctl09Paid).lblMessage.Text
-              End Sub)
+        Dim strPaid As String = NewClientOrder("Fax or Post")
         StringAssert.Contains(gOrderFormSaveFileName, strPaid)
         StringAssert.Contains(strEmail, File.ReadAllText(gOrderFormSaveFileName))
     End Sub

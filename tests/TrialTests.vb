@@ -83,4 +83,10 @@ Public Class TrialTests
         Assert.AreEqual(Date.Today.AddDays(-2), CDate(New PublicMethods().ReadXMLFile(XMLRowNumber.DaysLeft)))
     End Sub
 
+    <Test()> _
+    Public Sub ObsoleteChecksAnswerFalse()
+        Assert.IsFalse(New CYVETORegistration().NewYearCheck("Sample Product", 5, 1))
+        Assert.IsFalse(New CYVETORegistration().YearlyCheck("Sample Product", 5, 1))
+    End Sub
+
 End Class
