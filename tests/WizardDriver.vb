@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports Microsoft.Win32
 Imports NUnit.Framework
 
 ''' <summary>
@@ -21,7 +20,7 @@ Friend Module WizardDriver
         If IO.File.Exists(gstrXMLFileLocation) Then IO.File.Delete(gstrXMLFileLocation)
         objPublicMethods.ClearRegistryKeys()
         objPublicMethods.ClearFromHiddenXMLRegistrationFile()
-        gobjAutoRegDisplayType = Nothing
+        gobjAutoRegDisplayType = ctl11AutoRegMessage.AutoRegMessageDisplayType.None
         gbolUserAcceptedAgreement = True
         gbolIncreasedUsersUses = True
         colMessages.Clear()
