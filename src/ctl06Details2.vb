@@ -70,4 +70,11 @@ Friend Class ctl06Details2
         End If
     End Sub
 
+    ''' <summary>
+    ''' A price fetched so far is in the currency chosen before, so page 7 fetches it again.
+    ''' </summary>
+    Private Sub cboCurrency_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurrency.SelectionChangeCommitted
+        If cboCurrency.Text <> gobjDataColl.cboCurrency Then gobjDataColl.dblProductPrice = 0
+    End Sub
+
 End Class

@@ -84,13 +84,18 @@ Public Class OrderTests
     ''' <summary>
     ''' Fills what pages 5 and 6 still lack, pays by cheque on page 7 and presses Next.
     ''' </summary>
-    Private Sub FillAndOrder(ByVal frmWiz As frmWizard)
+    Private Sub FillAndOrder(ByVal frmWiz As frmWizard, Optional ByVal strCurrency As String = "")
         Dim ctlDetails As ctl05Details1 = CType(Shown(frmWiz), ctl05Details1)
         For Each objBox As TextBox In New TextBox() {ctlDetails.txtFirstName, ctlDetails.txtLastName, ctlDetails.txtStreet, ctlDetails.txtSuburb, ctlDetails.txtState, ctlDetails.txtPostCode, ctlDetails.txtCountry}
             If objBox.Text = "" Then objBox.Text = "New " & objBox.Name
         Next
         If ctlDetails.txtPassword.Text = "" Then ctlDetails.txtPassword.Text = "secret" : ctlDetails.txtReEnter.Text = "secret"
         frmWiz.cmdNext.PerformClick()
+        If strCurrency <> "" Then
+            Dim ctlDetails2 As ctl06Details2 = CType(Shown(frmWiz), ctl06Details2)
+            ctlDetails2.cboCurrency.SelectedItem = strCurrency
+            UserClick(ctlDetails2.cboCurrency, "OnSelectionChangeCommitted")
+        End If
         frmWiz.cmdNext.PerformClick()
         Dim ctlPayment As ctl07Payment = CType(Shown(frmWiz), ctl07Payment)
         UserClick(ctlPayment.cboPaymentType)
@@ -136,6 +141,7 @@ Public Class OrderTests
         Dim strEmailError As String = ""
         Dim strLoginError As String = ""
         Dim strFirstName As String = ""
+        Dim strPrice As String = ""
         Drive(Sub() objRegistration.ShowWizard(), _
               Sub(frmWiz)
                   ChooseMethod(frmWiz, "Web (Recommended)")
@@ -145,8 +151,10 @@ Public Class OrderTests
                   strLoginError = CType(Shown(frmWiz), ctl04Client).lblLoginError.Text
                   LogIn(frmWiz, "secret")
                   strFirstName = CType(Shown(frmWiz), ctl05Details1).txtFirstName.Text
-                  FillAndOrder(frmWiz)
+                  FillAndOrder(frmWiz, "AUD")
+                  strPrice = CType(Page(frmWiz, 7), ctl07Payment).lblProductPrice.Text
               End Sub)
+        StringAssert.EndsWith("76.95 AUD inc GST", strPrice, "the price in the currency picked on page 6")
         StringAssert.StartsWith("This email address is already registered", strEmailError)
         Assert.AreEqual("The email address or password is incorrect.", strLoginError)
         Assert.AreEqual("Stored FirstName", strFirstName)
