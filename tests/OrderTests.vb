@@ -82,7 +82,8 @@ Public Class OrderTests
     End Sub
 
     ''' <summary>
-    ''' Fills what pages 5 and 6 still lack, pays by cheque on page 7 and presses Next.
+    ''' Fills what pages 5 and 6 still lack, picks the currency on page 6 when one is given, pays by
+    ''' cheque on page 7 and presses Next.
     ''' </summary>
     Private Sub FillAndOrder(ByVal frmWiz As frmWizard, Optional ByVal strCurrency As String = "")
         Dim ctlDetails As ctl05Details1 = CType(Shown(frmWiz), ctl05Details1)
