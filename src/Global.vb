@@ -32,13 +32,13 @@ Module [Global]
 
 #Region " Web Service "
 
-	Public Const gstrWebServiceURLInternal As String = "http://webservice.example/registrationwebservice/registration.asmx"
-	Public Const gstrWebServiceURLExternal As String = "http://webservice.example/registrationwebservice/registration.asmx"
+	Public Const gstrWebServiceURLInternal As String = "https://webservice.example/registrationwebservice/registration.asmx"
+	Public Const gstrWebServiceURLExternal As String = "https://webservice.example/registrationwebservice/registration.asmx"
 	Public Const gstrWebServiceUserName As String = "ServiceUser"
 	Public Const gstrWebServicePassword As String = "<password>"
 	Public Const gstrWebServiceDomain As String = "EXAMPLEDOMAIN"
 	Public Const gstrWebsiteIPAddress As String = "203.0.113.10"
-	Public Const gstrWebsitePrivacyPage As String = "http://www.example/company/privacy.aspx"
+	Public Const gstrWebsitePrivacyPage As String = "https://www.example/company/privacy.aspx"
 
 	''' <summary>
 	''' The host program's appSettings value named strKey, or strDefault when it sets none. Lets a
@@ -50,6 +50,14 @@ Module [Global]
 		Dim objSetting As System.Configuration.KeyValueConfigurationElement = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings(strKey)
 		If objSetting Is Nothing Then Return strDefault
 		Return objSetting.Value
+	End Function
+
+	''' <summary>
+	''' The account the web service is called with, from the host program's appSettings
+	''' gstrWebServiceUserName, gstrWebServicePassword and gstrWebServiceDomain; empty where unset.
+	''' </summary>
+	Public Function gobjWebServiceCredential() As System.Net.NetworkCredential
+		Return New System.Net.NetworkCredential(gstrSetting("gstrWebServiceUserName", ""), gstrSetting("gstrWebServicePassword", ""), gstrSetting("gstrWebServiceDomain", ""))
 	End Function
 
 #End Region   'Web Service

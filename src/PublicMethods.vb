@@ -915,7 +915,7 @@ Class PublicMethods
         If dblVersionInGlobals > dblLastVersion Then
             'Get Webservice
             Dim webService As New CYVETOWebService.Registration()
-            Dim webServiceCredential As New NetworkCredential("<username>", "<password>", "<domain>")
+            Dim webServiceCredential As NetworkCredential = gobjWebServiceCredential()
             webService.Url = WebserviceURL() 'Provide the actual web service URL
             webService.Credentials = webServiceCredential
 
@@ -969,6 +969,7 @@ Class PublicMethods
         End If
 
         Graphic.Dispose()
+        myForm.Dispose()
     End Sub
 
 

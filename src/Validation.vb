@@ -9,13 +9,15 @@ Module Validation
 
     Function ValidMMYYDate(ByVal DateText As String) As Boolean
 
-        ' The pattern has no anchors, so any text containing two digits, a slash and two digits
-        ' passes this test. The checks below read only the first two and the last two characters.
-        If Regex.IsMatch(DateText, "[0-9]{2}/[0-9]{2}") = True Then
+        ' Only the whole text as two digits, a slash and two digits passes this test, so the
+        ' checks below read the month from the first two characters and the year from the last two.
+        If Regex.IsMatch(DateText, "^[0-9]{2}/[0-9]{2}$") = True Then
 
-            ' Both years are compared as two-digit strings and the month as a number. For example,
-            ' "07/31" checked during 2025 gives "31" >= "25" and 7 <= 12, so it returns True.
-            If Right(DateText, 2) >= Right(Year(Date.Now).ToString, 2) AndAlso Left(DateText, 2) <= 12 Then
+            ' Both years are compared as two-digit strings and the month as a number from 1 to 12,
+            ' not before this month in the current year. For example, "07/31" checked during 2025
+            ' gives "31" >= "25" and 7 <= 12, so it returns True.
+            If Right(DateText, 2) >= Right(Year(Date.Now).ToString, 2) AndAlso Left(DateText, 2) >= 1 AndAlso Left(DateText, 2) <= 12 _
+                AndAlso (Right(DateText, 2) > Right(Year(Date.Now).ToString, 2) OrElse Left(DateText, 2) >= Month(Date.Now)) Then
                 Return True
             Else
                 Return False

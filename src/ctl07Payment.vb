@@ -157,7 +157,8 @@ Friend Class ctl07Payment
     End Sub
 
     Private Sub cboPaymentType_Refresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPaymentType.Click
-        ' Clearing the list on every click also drops the current selection.
+        ' The methods are loaded on the first click only, so a later click keeps the selection.
+        If cboPaymentType.Items.Contains("Cheque") Then Exit Sub
         cboPaymentType.Items.Clear()
 
         If gobjDataColl.cboRegisterBy = "Web (Recommended)" Then
@@ -243,7 +244,7 @@ Friend Class ctl07Payment
                 Dim objPM As New PublicMethods
                 Dim obj03A As New CYVETOWebService.Registration
                 Dim CYVETO As System.Net.NetworkCredential
-                CYVETO = New System.Net.NetworkCredential("<username>", "<password>", "<domain>")
+                CYVETO = gobjWebServiceCredential()
                 obj03A.Url = objPM.WebserviceURL
                 obj03A.Credentials = CYVETO
 

@@ -104,7 +104,7 @@ Partial Friend Class ctl08Working
         Dim bolConcurrecyMessage As Boolean
         Dim objPublicMethods As New PublicMethods
         Dim objRegistration As New CYVETOWebService.Registration
-        Dim objNetCred As New System.Net.NetworkCredential("YOUR_USERNAME", "YOUR_PASSWORD", "YOUR_DOMAIN")
+        Dim objNetCred As System.Net.NetworkCredential = gobjWebServiceCredential()
         objRegistration.Url = objPublicMethods.WebserviceURL
         objRegistration.Credentials = objNetCred
 
@@ -194,7 +194,7 @@ Partial Friend Class ctl08Working
         Dim objPublicMethods As New PublicMethods
         Dim objRegistration As New CYVETOWebService.Registration
         'Create NetworkCrdentials object to validate RegistratoinWebService
-        Dim objNetCred As New System.Net.NetworkCredential("YOUR_USERNAME", "YOUR_PASSWORD", "YOUR_DOMAIN")
+        Dim objNetCred As System.Net.NetworkCredential = gobjWebServiceCredential()
         'Assign the Credentials object to webService
         objRegistration.Url = objPublicMethods.WebserviceURL
         objRegistration.Credentials = objNetCred

@@ -67,10 +67,12 @@ Friend Class frmPrivacy
                 ' still open an older saved file.
                 Try
                     lobjStreamWriter = New StreamWriter(strFileName)
-                    lobjStreamWriter.Write("<font face='arial' size='2'>")
-                    lobjStreamWriter.Write(strWebPrivacy)
-                    lobjStreamWriter.Write("</font>")
-                    lobjStreamWriter.Close()
+                    Using lobjStreamWriter
+                        lobjStreamWriter.Write("<font face='arial' size='2'>")
+                        lobjStreamWriter.Write(strWebPrivacy)
+                        lobjStreamWriter.Write("</font>")
+                        lobjStreamWriter.Close()
+                    End Using
                 Catch e As Exception
                     MessageBox.Show("Could not save the current privacy page" & vbCrLf & vbCrLf & e.Message, "CYVETO Registration", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Process.Start(gstrSetting("gstrWebsitePrivacyPage", gstrWebsitePrivacyPage))
@@ -87,7 +89,7 @@ Friend Class frmPrivacy
             MessageBox.Show("Cannot locate the Privacy.htm file and you are not connected to the internet", "CYVETO Registration", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
-        lobjFormWorking.Hide()
+        lobjFormWorking.Close()
 
     End Sub
 

@@ -379,7 +379,7 @@ Friend Class frmWizard
         'Create objects required
         Dim objPublicMethods As New PublicMethods
         Dim webRegistration As New CYVETOWebService.Registration
-        Dim ncCredentials As Net.NetworkCredential = New Net.NetworkCredential("WEBSERVICE_USER", "WEBSERVICE_PASSWORD", "WEBSERVICE_DOMAIN")
+        Dim ncCredentials As Net.NetworkCredential = gobjWebServiceCredential()
         webRegistration.Url = objPublicMethods.WebserviceURL()
         webRegistration.Credentials = ncCredentials
 

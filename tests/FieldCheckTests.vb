@@ -96,6 +96,11 @@ Public Class FieldCheckTests
         Assert.IsFalse(ValidMMYYDate("12/" & Right(CStr(Now.Year - 1), 2)), "past year")
         Assert.IsFalse(ValidMMYYDate("13/" & strThisYear), "month 13")
         Assert.IsFalse(ValidMMYYDate("1299"), "no slash")
+        Dim strNextYear As String = Right(CStr(Now.Year + 1), 2)
+        Assert.IsFalse(ValidMMYYDate("00/" & strNextYear), "month 0")
+        Assert.IsFalse(ValidMMYYDate("01/20" & strNextYear), "mm/yyyy")
+        Assert.IsFalse(ValidMMYYDate("x12/" & strNextYear), "text before mm/yy")
+        If Now.Month > 1 Then Assert.IsFalse(ValidMMYYDate(Format(Now.Month - 1, "00") & "/" & strThisYear), "last month")
 
         Assert.IsFalse(ValidCCCardNumber("4111 1111 1111"), "12 digits")
         Assert.IsTrue(ValidCCCardNumber("4111-1111 1111-1"), "13 digits, dashes and spaces")
