@@ -1,9 +1,3 @@
-#Region " Imports "
-
-Imports CYVETO.Framework2003
-
-#End Region
-
 ''' <summary>
 ''' Opening wizard page. It has no input, so it saves an empty collection and is always valid.
 ''' </summary>
@@ -28,7 +22,7 @@ Public Class ctl00Intro
 
     End Function
 
-    Private Sub ctl01Intro2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctl00Intro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim strRegLevel As String
 

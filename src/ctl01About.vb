@@ -46,7 +46,7 @@ Friend Class ctl01About
     ''' Me.Parent must be a frmWizard when Load fires, or the casts here fail. Buttons are reset
     ''' first, and the branches below then override Next and Accept by status.
     ''' </summary>
-    Private Sub ctl01Intro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctl01About_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objPM As New PublicMethods
 
         Dim pRegistered As String

@@ -32,7 +32,7 @@ Public Class ctl11AutoRegMessage
         Return True
     End Function
 
-    Public Sub ctl10Registered_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub ctl11AutoRegMessage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lWizard As frmWizard
 
         ' The parent must be a frmWizard, or CType throws.
