@@ -242,30 +242,29 @@ Friend Class ctl07Payment
 
                 'Instantiate a connection to the new webservice
                 Dim objPM As New PublicMethods
-                Dim obj03A As New CYVETOWebService.Registration
-                Dim CYVETO As System.Net.NetworkCredential
-                CYVETO = gobjWebServiceCredential()
-                obj03A.Url = objPM.WebserviceURL
-                obj03A.Credentials = CYVETO
+                Dim objRegistration As New CYVETOWebService.Registration
+                Dim objNetCred As System.Net.NetworkCredential = gobjWebServiceCredential()
+                objRegistration.Url = objPM.WebserviceURL
+                objRegistration.Credentials = objNetCred
 
                 ' Shown and refreshed before the blocking service call so it paints. It is closed
                 ' afterwards whether or not the call failed.
-                Dim obj As New FormWorking
-                obj.Show()
-                obj.Refresh()
+                Dim frmWorking As New FormWorking
+                frmWorking.Show()
+                frmWorking.Refresh()
                 Try
-                    gobjDataColl.dblProductPrice = Convert.ToDouble(obj03A.ProdRegistrationPriceAutoGST(gobjDataColl.txtProductName, gobjDataColl.cboCurrency))
+                    gobjDataColl.dblProductPrice = Convert.ToDouble(objRegistration.ProdRegistrationPriceAutoGST(gobjDataColl.txtProductName, gobjDataColl.cboCurrency))
                 Catch ex As Exception
                     Dim ts As New TraceSwitch("myTraceSwitch", "Will get value from config file if it exists")
                     Trace.WriteLineIf(ts.TraceError, "Error occured in ctl07Payment.ctl07Payment_Load at " & Now.ToString & ": " & ex.Message)
 
                     Dim strMessage As String
                     strMessage = "There was an error getting the price of this product from our servers."
-                    strMessage += Chr(13) + Chr(10) + Chr(13) + Chr(10) + "Please contact us at info@vendor.example for the product price."
+                    strMessage += vbCrLf + vbCrLf + "Please contact us at info@vendor.example for the product price."
                     MessageBox.Show(strMessage, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
-                obj.Close()
+                frmWorking.Close()
             End If
             ' The price label shows only for a positive price, and " inc GST" is added only for
             ' AUD.
@@ -277,7 +276,7 @@ Friend Class ctl07Payment
             'Continue as normal
             Dim strMessage As String
             strMessage = "Unable to show a price of this product as there was an error contacting our servers."
-            strMessage += Chr(13) + Chr(10) + Chr(13) + Chr(10) + "Please go to www.vendor.example or contact us at info@vendor.example for the product price."
+            strMessage += vbCrLf + vbCrLf + "Please go to www.vendor.example or contact us at info@vendor.example for the product price."
             MessageBox.Show(strMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub

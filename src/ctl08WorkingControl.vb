@@ -202,19 +202,19 @@ Partial Friend Class ctl08Working
         Dim bolProcessIsComplete As Boolean = True
 
         Dim iOrderID As Integer = 0
-        Dim dProdPriceUSD As Decimal = 0
-        Dim dProdPriceAUD As Decimal = 0
+        Dim dGSTPercent As Decimal = 0
+        Dim dProdPrice As Decimal = 0
         Dim dsProdRegistrationSelect As DataSet
         Try
 
             dsProdRegistrationSelect = objRegistration.ProdRegistrationSelect([Global].gobjDataColl.txtProductName)
 
-            dProdPriceAUD = objRegistration.ProdRegistrationPrice([Global].gobjDataColl.txtProductName, _
+            dProdPrice = objRegistration.ProdRegistrationPrice([Global].gobjDataColl.txtProductName, _
                                                             [Global].gobjDataColl.cboCurrency, False)
 
             'Only for trial version display 50% discount for free upgrade
             If gobjAutoRegDisplayType = ctl11AutoRegMessage.AutoRegMessageDisplayType.NoFreeUpgrade Then
-                dProdPriceAUD = CDec(CDbl(dProdPriceAUD) * 0.5)
+                dProdPrice = CDec(dProdPrice * 0.5)
                 For Each objProduct As System.Data.DataRow In dsProdRegistrationSelect.Tables(0).Rows
                     objProduct.Item("SellAmt") = CDec(objProduct.Item("SellAmt").ToString) * 0.5
                     objProduct.Item("OriginalSellAmt") = CDec(objProduct.Item("OriginalSellAmt").ToString) * 0.5
@@ -222,13 +222,13 @@ Partial Friend Class ctl08Working
             End If
 
             If [Global].gobjDataColl.cboCurrency = "AUD" Then
-                dProdPriceUSD = 0.1D
+                dGSTPercent = gdblGSTPercent
             End If
 
             iOrderID = objRegistration.ClientSubmitOrder([Global].gobjDataColl.txtClientContactID, _
                                                          dsProdRegistrationSelect, _
-                                                         dProdPriceAUD, _
-                                                         dProdPriceUSD, _
+                                                         dProdPrice, _
+                                                         dGSTPercent, _
                                                          strText)
 
         Catch ex As Exception
@@ -239,8 +239,8 @@ Partial Friend Class ctl08Working
             'The order was succesfully submitted. Send a confirmation email to the client
             Try
                 Dim bolEmailSucceed As Boolean = False
-                bolEmailSucceed = objRegistration.ClientOrderConfirmationEmail(dsProdRegistrationSelect, dProdPriceUSD, _
-                                        dProdPriceAUD, iOrderID, [Global].gobjDataColl.cboPaymentType.ToString, _
+                bolEmailSucceed = objRegistration.ClientOrderConfirmationEmail(dsProdRegistrationSelect, dGSTPercent, _
+                                        dProdPrice, iOrderID, [Global].gobjDataColl.cboPaymentType.ToString, _
                                         [Global].gobjDataColl.txtFirstName, [Global].gobjDataColl.txtEmail)
             Catch ex As Exception
 

@@ -24,8 +24,8 @@ Friend Class frmPrivacy
     ''' </summary>
     Public Sub ShowPolicy()
         Dim lobjFormWorking As FormWorking
-        Dim strStartOfPrivacyPolicy As Integer
-        Dim strEndOfPrivacyPolicy As Integer
+        Dim intStartOfPrivacyPolicy As Integer
+        Dim intEndOfPrivacyPolicy As Integer
         Dim strWebPrivacy As String
         Dim strFileName As String
         Dim lobjStreamWriter As StreamWriter
@@ -52,15 +52,15 @@ Friend Class frmPrivacy
                 lobjTextEncoding = New UTF8Encoding()
                 strWebPrivacy = lobjTextEncoding.GetString(lbytWebPrivacy)
 
-                strStartOfPrivacyPolicy = strWebPrivacy.IndexOf("<!-- Start of privacy policy. Don't Delete this -->")
+                intStartOfPrivacyPolicy = strWebPrivacy.IndexOf("<!-- Start of privacy policy. Don't Delete this -->")
                 ' IndexOf rejects a negative start, so a missing start marker (-1) is searched
                 ' from 0.
-                strEndOfPrivacyPolicy = strWebPrivacy.IndexOf("<!-- End of privacy policy. Don't Delete this -->", Math.Max(strStartOfPrivacyPolicy, 0))
+                intEndOfPrivacyPolicy = strWebPrivacy.IndexOf("<!-- End of privacy policy. Don't Delete this -->", Math.Max(intStartOfPrivacyPolicy, 0))
                 ' A start marker at index 0 counts as missing. If either marker is missing or out
                 ' of order, the whole page is saved. The slice keeps the start marker and drops
                 ' the end marker: start 100 and end 500 give 400 characters from index 100.
-                If strStartOfPrivacyPolicy > 0 And strEndOfPrivacyPolicy > strStartOfPrivacyPolicy Then
-                    strWebPrivacy = strWebPrivacy.Substring(strStartOfPrivacyPolicy, strEndOfPrivacyPolicy - strStartOfPrivacyPolicy)
+                If intStartOfPrivacyPolicy > 0 And intEndOfPrivacyPolicy > intStartOfPrivacyPolicy Then
+                    strWebPrivacy = strWebPrivacy.Substring(intStartOfPrivacyPolicy, intEndOfPrivacyPolicy - intStartOfPrivacyPolicy)
                 End If
 
                 ' If saving fails, the online page opens in the browser, and the check below may
