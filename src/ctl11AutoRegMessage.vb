@@ -71,9 +71,9 @@ Public Class ctl11AutoRegMessage
         Me.lblMessage.Text = ""
         Me.lblMessage.Text &= "Sorry we are unable to register this version of " & gobjDataColl.txtProductName & " because you have exceeded your free upgrade time period." & vbCrLf
         ' After the vbCrLf above, this second line break leaves a blank line between paragraphs.
-        Me.lblMessage.Text &= Chr(13) & Chr(10)
+        Me.lblMessage.Text &= vbCrLf
         Me.lblMessage.Text &= "This is version " & gobjDataColl.dblProductVersion.ToString & " and you are not able to register any version newer than " & gdblNewestVersion.ToString & vbCrLf
-        Me.lblMessage.Text &= Chr(13) & Chr(10)
+        Me.lblMessage.Text &= vbCrLf
         ' The 50% wording is fixed text; the amount is whatever dblProductPrice holds. "c" formats
         ' it in the current culture, so 49.5 shows as $49.50 under en-US.
         Me.lblMessage.Text &= "Please click 'Next' to purchase this new version for " & gobjDataColl.dblProductPrice.ToString("c") & " which is 50% the regular price." & vbCrLf
@@ -83,7 +83,7 @@ Public Class ctl11AutoRegMessage
         Me.lblHeading.Text = "You have not purchased this product from us"
         Me.lblMessage.Text = ""
         Me.lblMessage.Text &= "Sorry but our records show that you have not purchased this product from us." & vbCrLf
-        Me.lblMessage.Text &= Chr(13) & Chr(10)
+        Me.lblMessage.Text &= vbCrLf
         Me.lblMessage.Text &= "You can click 'Next' to purchase this new version for " & gobjDataColl.dblProductPrice.ToString("c") & "." & vbCrLf
     End Sub
 
@@ -91,9 +91,9 @@ Public Class ctl11AutoRegMessage
         Me.lblHeading.Text = "Too many registrations of this product"
         Me.lblMessage.Text = ""
         Me.lblMessage.Text &= "Sorry but our records show that you have registered this product on too many computers." & vbCrLf
-        Me.lblMessage.Text &= Chr(13) & Chr(10)
+        Me.lblMessage.Text &= vbCrLf
         Me.lblMessage.Text &= "If you believe this is incorrect then please contact CYVETO to sort out this matter." & vbCrLf
-        Me.lblMessage.Text &= Chr(13) & Chr(10)
+        Me.lblMessage.Text &= vbCrLf
         Me.lblMessage.Text &= "Alternatively you can click 'Next' to purchase another version for " & gobjDataColl.dblProductPrice.ToString("c") & "." & vbCrLf
 
     End Sub

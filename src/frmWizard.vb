@@ -266,7 +266,7 @@ Friend Class frmWizard
                     cmdPrevious.Enabled = True
                     cmdPrevious.Text = "< Previous"
                 End If
-                ShowPage(Convert.ToInt16(intCurrentPage + 1))
+                ShowPage(intCurrentPage + 1)
         End Select
 
     End Sub
@@ -289,7 +289,7 @@ Friend Class frmWizard
             Case 11 'AutoReg screen
                 ShowPage(4)
             Case Else
-                ShowPage(Convert.ToInt16(intCurrentPage - 1))
+                ShowPage(intCurrentPage - 1)
         End Select
     End Sub
 
@@ -388,7 +388,6 @@ Friend Class frmWizard
         If [Global].gobjDataColl.txtNewClientEmail = "" Then 'Login a current client
 
             Dim intClientContactID As Integer = 0
-            Dim intUserFound As Boolean = False
 
             'show form saying waiting for network
             Dim frmwait As New FormWorking()
