@@ -1,8 +1,8 @@
 Imports NUnit.Framework
 
 ''' <summary>
-''' Job 13: each page's Valid refuses an empty or malformed required field, marks it, and accepts
-''' the page once it is filled. Then the Validation rules those checks rest on.
+''' Field checks: each page's Valid refuses an empty or malformed required field, marks it, and
+''' accepts the page once it is filled. Then the Validation rules those checks rest on.
 ''' </summary>
 <TestFixture()> _
 Public Class FieldCheckTests

@@ -2,8 +2,9 @@ Imports System.IO
 Imports NUnit.Framework
 
 ''' <summary>
-''' Jobs 7 to 12 and 16 against the stand-ins that stubs/start runs, checked by what the service's
-''' data file, the mail folder or the Desktop holds afterwards.
+''' Web orders for new and existing clients, "already registered", Email and Fax or Post orders,
+''' the connection page and the privacy policy, against the stand-ins that stubs/start runs,
+''' checked by what the service's data file, the mail folder or the Desktop holds afterwards.
 ''' </summary>
 <TestFixture()> _
 Public Class OrderTests

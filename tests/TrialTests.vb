@@ -1,7 +1,8 @@
 Imports NUnit.Framework
 
 ''' <summary>
-''' Jobs 1 to 4 of the trial check, and the rules of the licence data they rest on.
+''' The trial check in uses and days mode, its answer and the non-silent check, and the rules of
+''' the licence data they rest on.
 ''' </summary>
 <TestFixture()> _
 Public Class TrialTests

@@ -1,7 +1,8 @@
 Imports NUnit.Framework
 
 ''' <summary>
-''' Jobs 5, 6, 14 and 17: the wizard and about screen as ShowWizard and ShowAbout open them.
+''' The registration wizard, the unlock key, the about screen and unregistering, as ShowWizard and
+''' ShowAbout open them.
 ''' </summary>
 <TestFixture()> _
 Public Class WizardTests
